@@ -136,8 +136,8 @@ Public Class Form1
         ' Stays disabled until Timer1_Tick sees the worker finish.
         btnStart.Enabled = False
         Dim pOut As String = TextBox2.Text
-        If frmServise.CheckBox1.Checked = True Then
-            resizePic = True
+        resizePic = frmServise.CheckBox1.Checked
+        If resizePic Then
             If frmServise.RadioButton1.Checked = True Then
                 resizeWidth = True
                 resizeHeight = False
@@ -157,9 +157,7 @@ Public Class Form1
                 new_width2 = Val(frmServise.txtWidth2.Text)
                 new_height2 = Val(frmServise.txtHeight2.Text)
             End If
-            If frmServise.checkNoResize.Checked = False Then
-                noResizePic = False
-            End If
+            noResizePic = frmServise.checkNoResize.Checked
 
         End If
 
@@ -306,10 +304,7 @@ Public Class Form1
 
             ' The output keeps the source file name and extension even though the data is always
             ' JPEG.
-            Dim pa As String = pathOut & "\" & IO.Path.GetFileName(pathIn)
-            ' Collapses the double slash when the chosen folder ends in a backslash. For example,
-            ' "D:\" plus "\a.png" gives "D:\\a.png", which becomes "D:\a.png".
-            pa = pa.Replace("\\", "\")
+            Dim pa As String = IO.Path.Combine(pathOut, IO.Path.GetFileName(pathIn))
             imgNew.Save(pa, jgpEncoder, myEncoderParameters)
             imgNew.Dispose()
 
