@@ -1,25 +1,14 @@
-Imports PictureResize.My
-
 Public Class BatchTests
-    Implements IDisposable
+    Inherits MainWindowTest
 
-    Private ReadOnly source As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())).FullName
-    Private ReadOnly target As String = IO.Directory.CreateDirectory(IO.Path.Combine(source, "out")).FullName
-    Private ReadOnly main As New Form1
+    Private ReadOnly target As String = IO.Directory.CreateDirectory(IO.Path.Combine(dir, "out")).FullName
 
     Sub New()
-        main.Show()
         main.TextBox2.Text = target
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        main.Dispose()
-        MyProject.Forms.frmServise = Nothing
-        IO.Directory.Delete(source, True)
-    End Sub
-
     Private Sub AddPicture(name As String, width As Integer, height As Integer, Optional noisy As Boolean = False)
-        Dim path = IO.Path.Combine(source, name)
+        Dim path = IO.Path.Combine(dir, name)
         Dim random As New Random(1)
         Using bmp As New Bitmap(width, height)
             For x = 0 To If(noisy, width - 1, -1)
@@ -138,7 +127,7 @@ Public Class BatchTests
 
     <Fact>
     Sub UnreadableFileShowsItsErrorAndTheBatchGoesOn()
-        Dim bad = IO.Path.Combine(source, "bad.png")
+        Dim bad = IO.Path.Combine(dir, "bad.png")
         IO.File.WriteAllText(bad, "no picture")
         main.ListBox1.Items.Add(bad)
         AddPicture("a.png", 40, 30)

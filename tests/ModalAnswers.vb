@@ -18,6 +18,8 @@ Friend Class ModalAnswers
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
             If Not f.Modal OrElse answered.Contains(f) Then Continue For
             answered.Add(f)
+            ' A dialog shows the same form each time: once hidden, it may be answered again.
+            AddHandler f.VisibleChanged, Sub() answered.Remove(f)
             ' Mono's message box keeps its message in this field.
             Dim message = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
             Seen.Add(If(message Is Nothing, f.Name, CStr(message.GetValue(f))))
