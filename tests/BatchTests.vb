@@ -11,11 +11,13 @@ Public Class BatchTests
         Dim path = IO.Path.Combine(dir, name)
         Dim random As New Random(1)
         Using bmp As New Bitmap(width, height)
-            For x = 0 To If(noisy, width - 1, -1)
-                For y = 0 To height - 1
-                    bmp.SetPixel(x, y, Color.FromArgb(random.Next(256), random.Next(256), random.Next(256)))
+            If noisy Then
+                For x = 0 To width - 1
+                    For y = 0 To height - 1
+                        bmp.SetPixel(x, y, Color.FromArgb(random.Next(256), random.Next(256), random.Next(256)))
+                    Next
                 Next
-            Next
+            End If
             bmp.Save(path, If(name.EndsWith(".png"), Imaging.ImageFormat.Png, Imaging.ImageFormat.Jpeg))
         End Using
         main.ListBox1.Items.Add(path)
@@ -126,15 +128,24 @@ Public Class BatchTests
     End Sub
 
     <Fact>
-    Sub UnreadableFileShowsItsErrorAndTheBatchGoesOn()
+    Sub UnreadableFileShowsItsErrorAndTheBatchGoesOnWithItsProgress()
         Dim bad = IO.Path.Combine(dir, "bad.png")
         IO.File.WriteAllText(bad, "no picture")
         main.ListBox1.Items.Add(bad)
-        AddPicture("a.png", 40, 30)
-        Dim seen = Start()
+        ' Enough pictures for the batch to outlast the first progress tick, 2 seconds in.
+        For i = 1 To 12
+            AddPicture(i & ".png", 40, 30)
+        Next
+        Dim seen As List(Of String), progress = 0
+        Using sampler As New Timer With {.Interval = 50}
+            AddHandler sampler.Tick, Sub() progress = Math.Max(progress, main.ProgressBar1.Value)
+            sampler.Start()
+            seen = Start()
+        End Using
         Assert.Equal(2, seen.Count)
         Assert.Equal("Процесс завершен", seen(1))
-        Assert.Equal(New Size(40, 30), Written("a.png"))
+        Assert.Equal(New Size(40, 30), Written("12.png"))
         Assert.False(IO.File.Exists(IO.Path.Combine(target, "bad.png")))
+        Assert.InRange(progress, 1, 13)
     End Sub
 End Class
