@@ -240,7 +240,7 @@ Public Class Form1
         Try
             ' The file is read fully into memory and its stream closed before decoding, so the
             ' source file is not held open while the image is processed.
-            Dim FS As New FileStream(pathIn, FileMode.Open)
+            Dim FS As New FileStream(pathIn, FileMode.Open, FileAccess.Read)
             Dim TheImage As BinaryReader = New BinaryReader(FS)
             Dim TheBTS As Byte() = TheImage.ReadBytes(FS.Length)
             FS.Dispose()
@@ -252,7 +252,9 @@ Public Class Form1
 
             ' Image.FromStream needs its stream alive while the image is used, so the pixels are
             ' copied into a new Bitmap before memStream is disposed.
-            Dim bmpImg As New System.Drawing.Bitmap(Image.FromStream(memStream)) 'грузим в память
+            Dim imgStream As Image = Image.FromStream(memStream)
+            Dim bmpImg As New System.Drawing.Bitmap(imgStream) 'грузим в память
+            imgStream.Dispose()
             memStream.Dispose()
 
             Dim t As Integer = bmpImg.Width
@@ -496,7 +498,9 @@ Public Class Form1
         ' 16 - ширина, 16 - высота
         ' 17.09.2009 Выравниваем картинку по высеоте как в ItemHeight
 
-        Dim ico As System.Drawing.Icon = New System.Drawing.Icon(System.Drawing.Icon.FromHandle(bmp.GetHicon()), 16, 16)
+        Dim hIcon As IntPtr = bmp.GetHicon()
+        Dim icoHandle As System.Drawing.Icon = System.Drawing.Icon.FromHandle(hIcon)
+        Dim ico As System.Drawing.Icon = New System.Drawing.Icon(icoHandle, 16, 16)
         ' The icon takes a 16-pixel column at the full item height, and the text rectangle starts
         ' 16 pixels to the right of it.
         Dim rectImage As New System.Drawing.Rectangle(e.Bounds.Left, e.Bounds.Top, 16, e.Bounds.Height)
@@ -512,7 +516,15 @@ Public Class Form1
         e.Graphics.DrawString(ListBox1.Items(e.Index).ToString(), e.Font, brush, rectText, System.Drawing.StringFormat.GenericDefault)
         e.Graphics.DrawIcon(ico, rectImage)
         e.DrawFocusRectangle()
+        ' Icon.FromHandle does not own the handle that GetHicon made, so it is destroyed here, on
+        ' Windows, where user32 is.
+        ico.Dispose()
+        icoHandle.Dispose()
+        If Environment.OSVersion.Platform = PlatformID.Win32NT Then DestroyIcon(hIcon)
+        bmp.Dispose()
     End Sub
+
+    Private Declare Function DestroyIcon Lib "user32.dll" (ByVal hIcon As IntPtr) As Boolean
 
     Private Sub CMS1_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles CMS1.Opening
 

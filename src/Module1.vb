@@ -2,7 +2,9 @@ Imports System.Drawing.Imaging
 Module Module1
 
     Sub SaveImage(ByRef width As Integer, ByRef imgPath As String, ByRef imgName As String, ByVal pathOut As String)
-        Dim imgOld As New Bitmap(Image.FromFile(imgPath))
+        Dim imgFile As Image = Image.FromFile(imgPath)
+        Dim imgOld As New Bitmap(imgFile)
+        imgFile.Dispose()
 
         Dim newWidth As Integer = 300
         ' Height keeps the aspect ratio at width 300, so 1200×900 gives 900 / 4 = 225. Fractions

@@ -57,7 +57,10 @@ Public Class BatchTests
                       s.checkNoResize.Checked = True
                       s.TrackBar1.Value = 50
                   End Sub)
-        Assert.Equal({"Процесс завершен"}, Start())
+        ' A picture that another program holds open for reading alone is still read.
+        Using held As New IO.FileStream(IO.Path.Combine(dir, "b.jpg"), IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
+            Assert.Equal({"Процесс завершен"}, Start())
+        End Using
         Assert.Equal(New Size(200, 150), Written("a.png"))
         Assert.Equal(New Size(100, 50), Written("b.jpg"))
         Dim total = (New IO.FileInfo(IO.Path.Combine(target, "a.png")).Length + New IO.FileInfo(IO.Path.Combine(target, "b.jpg")).Length) / 1024 / 1024
