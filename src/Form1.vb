@@ -490,7 +490,9 @@ Public Class Form1
         ' The index is -1 when the list draws with no items.
         If e.Index < 0 Then Return
 
-        Dim bmp As Bitmap = New Bitmap(My.Resources.picture_3212)
+        Dim bmpRes As Bitmap = My.Resources.picture_3212
+        Dim bmp As Bitmap = New Bitmap(bmpRes)
+        bmpRes.Dispose()
         e.DrawBackground()
 
         ' здесь e.Bounds представляет собой прямоугольник, соответствующий элементу списка. 
