@@ -5,7 +5,7 @@ Imports System.IO
 Public Class Form1
     Dim newsize As Double = 0
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddFolder.Click
+    Private Sub btnAddFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddFolder.Click
         Dim pIn As String
         FBD1.ShowDialog()
         ' The dialog result is not checked. After a cancel, SelectedPath keeps the previous value,
