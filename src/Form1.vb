@@ -12,7 +12,6 @@ Public Class Form1
         ' and the repeated files are removed by the duplicate pass.
         If FBD1.SelectedPath.Length > 1 Then
 
-            pIn = ""
             pIn = FBD1.SelectedPath
             ' A three-letter pattern such as "*.tif" or "*.jpe" also matches longer extensions
             ' like ".tiff" and ".jpeg", so the same file can be returned twice.
@@ -244,7 +243,6 @@ Public Class Form1
             Dim TheImage As BinaryReader = New BinaryReader(FS)
             Dim TheBTS As Byte() = TheImage.ReadBytes(FS.Length)
             FS.Dispose()
-            FS.Close()
 
             Dim memStream As New IO.MemoryStream()
             memStream.Write(TheBTS, 0, TheBTS.Length)
@@ -270,7 +268,7 @@ Public Class Form1
                     ' Keeps the aspect ratio for a fixed height. For example, 4000x3000 at
                     ' new_height 600 gives 4000 / (3000 / 600) = 800.
                     t = bmpImg.Width / (bmpImg.Height / new_height)
-                    p = Val(new_height)
+                    p = new_height
                 End If
                 If resizeMy = True Then
                     t = new_width2
@@ -291,7 +289,7 @@ Public Class Form1
             Dim imgNew As New System.Drawing.Bitmap(t, p) 'новая матрица данных
 
             Dim gr As System.Drawing.Graphics 'новое полотно
-            gr = gr.FromImage(imgNew) 'определяем полотно
+            gr = Graphics.FromImage(imgNew) 'определяем полотно
 
             gr.InterpolationMode = Drawing2D.InterpolationMode.Default
             gr.DrawImage(bmpImg, New Rectangle(0, 0, t, p))
@@ -313,8 +311,6 @@ Public Class Form1
             myEncoderParameter.Dispose()
             myEncoderParameters.Dispose()
 
-            jgpEncoder = Nothing
-            myEncoder = Nothing
             Dim f As System.IO.FileInfo = New FileInfo(pa)
             ' newsize is the running total of output sizes in MB. It is read by Timer1_Tick only
             ' after potok shows the worker has finished.

@@ -9,7 +9,7 @@ Module Module1
         Dim newWidth As Integer = 300
         ' Height keeps the aspect ratio at width 300, so 1200×900 gives 900 / 4 = 225. Fractions
         ' round to the nearest integer.
-        Dim newHeight As Integer = imgOld.Height / (imgOld.Width / 300)
+        Dim newHeight As Integer = imgOld.Height / (imgOld.Width / newWidth)
 
         Dim imgNew As New Bitmap(newWidth, newHeight)
 
@@ -32,8 +32,6 @@ Module Module1
         imgNew.Dispose()
         myEncoderParameter.Dispose()
         myEncoderParameters.Dispose()
-        jgpEncoder = Nothing
-        myEncoder = Nothing
     End Sub
 
     ''' <summary>
